@@ -53,7 +53,6 @@ Public Class checkboxTituloGrilla
     ''' <param name="p_texto">Texto de la columna</param>
     Public Function f_newCheck(ByVal p_texto As String, ByVal p_str_toolTip As String) As CheckBox
         Dim txt As New CheckBox
-        Dim lbl As New Label
 
         ' The ID comes from the column name, so "Nombre" gives "chb_seleccionar_Nombre". Column
         ' names must differ within one grid to keep the IDs unique.
