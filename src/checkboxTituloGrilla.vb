@@ -52,14 +52,14 @@ Public Class checkboxTituloGrilla
     ''' </summary>
     ''' <param name="p_texto">Texto de la columna</param>
     Public Function f_newCheck(ByVal p_texto As String, ByVal p_str_toolTip As String) As CheckBox
-        Dim txt As New CheckBox
+        Dim chb As New CheckBox
 
         ' The ID comes from the column name, so "Nombre" gives "chb_seleccionar_Nombre". Column
         ' names must differ within one grid to keep the IDs unique.
-        txt.ID = "chb_seleccionar_" + a_str_headColumna
-        txt.Checked = False
+        chb.ID = "chb_seleccionar_" + a_str_headColumna
+        chb.Checked = False
 
-        f_newCheck = txt
+        f_newCheck = chb
     End Function
 
 End Class
